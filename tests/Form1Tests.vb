@@ -58,6 +58,15 @@ Public Class Form1Tests
         Return result
     End Function
 
+    Sub AssertAllCleared()
+        Assert.Equal("|||||", Letters(1))
+        Assert.Equal("|||||", Letters(6))
+        Assert.Equal("", Box("TextBox11").Text)
+        Assert.False(Box("TextBox11").ReadOnly)
+        Assert.False(Shown("Label2") Or Shown("Label3") Or Shown("Label4"))
+        Assert.Equal("00000", Lamps(SenderLamps, 290))
+    End Sub
+
     <Fact>
     Public Sub StartDrawsTheFifteenLampOutlinesAndHidesTheLabels()
         Dim image As Bitmap = CType(form.Controls("PictureBox1"), PictureBox).Image
@@ -115,11 +124,7 @@ Public Class Form1Tests
         For i = 3 To 6
             Click("Button2")
         Next
-        Assert.Equal("|||||", Letters(1))
-        Assert.Equal("|||||", Letters(6))
-        Assert.False(Box("TextBox11").ReadOnly)
-        Assert.False(Shown("Label2") Or Shown("Label3") Or Shown("Label4"))
-        Assert.Equal("00000", Lamps(SenderLamps, 290))
+        AssertAllCleared()
     End Sub
 
     <Fact>
@@ -135,12 +140,7 @@ Public Class Form1Tests
         Box("TextBox11").Text = "sos"
         Click("Button2")
         Click("Button1")
-        Assert.Equal("|||||", Letters(1))
-        Assert.Equal("|||||", Letters(6))
-        Assert.Equal("", Box("TextBox11").Text)
-        Assert.False(Box("TextBox11").ReadOnly)
-        Assert.False(Shown("Label2") Or Shown("Label3") Or Shown("Label4"))
-        Assert.Equal("00000", Lamps(SenderLamps, 290))
+        AssertAllCleared()
         Click("Button2")
         Assert.False(Shown("Label2") Or Shown("Label3") Or Shown("Label4"))
         Assert.Equal("|||||", Letters(6))
