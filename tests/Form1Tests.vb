@@ -7,6 +7,7 @@ Public Class Form1Tests
 
     ReadOnly SenderLamps As Integer() = {122, 144, 166, 188, 210}
     ReadOnly MiddleLamps As Integer() = {393, 415, 437, 459, 481}
+    ReadOnly ReceiverLamps As Integer() = {668, 690, 712, 734, 756}
     ReadOnly form As New Form1()
 
     Public Sub New()
@@ -70,7 +71,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub StartDrawsTheFifteenLampOutlinesAndHidesTheLabels()
         Dim image As Bitmap = CType(form.Controls("PictureBox1"), PictureBox).Image
-        For Each lamp In {122, 144, 166, 188, 210, 668, 690, 712, 734, 756}.Select(Function(x) New Point(x, 290)).
+        For Each lamp In SenderLamps.Concat(ReceiverLamps).Select(Function(x) New Point(x, 290)).
                 Concat(MiddleLamps.Select(Function(x) New Point(x, 155)))
             Assert.NotEqual(Color.White.ToArgb(), image.GetPixel(lamp.X, lamp.Y + 6).ToArgb())
             Assert.Equal(Color.White.ToArgb(), image.GetPixel(lamp.X + 6, lamp.Y + 6).ToArgb())
@@ -109,7 +110,7 @@ Public Class Form1Tests
         Assert.Equal(Color.Yellow.ToArgb(), ScreenColor(721, 234))
         Assert.Equal("10011", Lamps(MiddleLamps, 155))
         ' PictureBox2 covers the receiver's leftmost lamp on screen under Mono.
-        Assert.Equal("0011", Lamps({690, 712, 734, 756}, 290))
+        Assert.Equal("0011", Lamps(ReceiverLamps.Skip(1).ToArray(), 290))
     End Sub
 
     <Fact>
