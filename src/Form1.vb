@@ -153,9 +153,10 @@ Public Class Form1
 
 
     ''' <summary>
-    ''' Maps A to Z onto 1 to 26. Any other character leaves KZ unchanged from the previous lookup.
+    ''' Maps A to Z onto 1 to 26. Any other character, or none, gives 0, so no lamp lights.
     ''' </summary>
     Private Sub K()
+        KZ = 0
         If Z = "A" Then KZ = 1
         If Z = "B" Then KZ = 2
         If Z = "C" Then KZ = 3

@@ -122,7 +122,11 @@ Public Class Form1Tests
         Assert.Equal(Color.DarkOrange, Box("TextBox2").ForeColor)
         Assert.Equal(Color.Black, Box("TextBox1").ForeColor)
         Assert.Equal("01111", Lamps(SenderLamps, 290))
-        For i = 3 To 6
+        ' A missing letter is sent as no code, not as the previous one.
+        Click("Button2")
+        Click("Button2")
+        Assert.Equal("00000", Lamps(SenderLamps, 290))
+        For i = 5 To 6
             Click("Button2")
         Next
         AssertAllCleared()
