@@ -200,14 +200,15 @@ Public Class Form1
         ' Refresh wipes the wire dots and lamp fills of the previous letter before the next one is
         ' drawn.
         PictureBox1.Refresh()
-        ' The word box is locked while the letters are being sent and unlocked only after the
-        ' cycle resets.
+        ' The word box is locked while the letters are being sent and unlocked after the cycle
+        ' resets, or at once when there is nothing to send.
         TextBox11.ReadOnly = True
 
         If LEER = 1 Then
             Label4.Visible = False
             Label3.Visible = False
             Label2.Visible = False
+            TextBox11.ReadOnly = False
 
         End If
 
