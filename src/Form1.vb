@@ -323,6 +323,7 @@ Public Class Form1
         If L3 = 1 Then g.FillEllipse(brushr, 166, 290, 12, 12) Else g.FillEllipse(brushd, 166, 290, 12, 12)
         If L4 = 1 Then g.FillEllipse(brushr, 144, 290, 12, 12) Else g.FillEllipse(brushd, 144, 290, 12, 12)
         If L5 = 1 Then g.FillEllipse(brushr, 122, 290, 12, 12) Else g.FillEllipse(brushd, 122, 290, 12, 12)
+        g.Dispose() : brushd.Dispose() : brushr.Dispose()
 
 
     End Sub
@@ -342,6 +343,7 @@ Public Class Form1
         If L3 = 1 Then g.FillEllipse(brushr, 437, 155, 12, 12) Else g.FillEllipse(brushd, 437, 155, 12, 12)
         If L4 = 1 Then g.FillEllipse(brushr, 415, 155, 12, 12) Else g.FillEllipse(brushd, 415, 155, 12, 12)
         If L5 = 1 Then g.FillEllipse(brushr, 393, 155, 12, 12) Else g.FillEllipse(brushd, 393, 155, 12, 12)
+        g.Dispose() : brushd.Dispose() : brushr.Dispose()
 
 
     End Sub
@@ -360,6 +362,7 @@ Public Class Form1
         If L3 = 1 Then g.FillEllipse(brushr, 712, 290, 12, 12) Else g.FillEllipse(brushd, 712, 290, 12, 12)
         If L4 = 1 Then g.FillEllipse(brushr, 690, 290, 12, 12) Else g.FillEllipse(brushd, 690, 290, 12, 12)
         If L5 = 1 Then g.FillEllipse(brushr, 668, 290, 12, 12) Else g.FillEllipse(brushd, 668, 290, 12, 12)
+        g.Dispose() : brushd.Dispose() : brushr.Dispose()
 
 
     End Sub
@@ -399,6 +402,7 @@ Public Class Form1
         g.FillEllipse(brushd, 437, 155, 12, 12)
         g.FillEllipse(brushd, 459, 155, 12, 12)
         g.FillEllipse(brushd, 481, 155, 12, 12)
+        g.Dispose() : brushd.Dispose() : brushr.Dispose()
 
 
         Z1 = Nothing
@@ -655,6 +659,7 @@ Public Class Form1
             sposx = sposx + pitch
             n = n - 1
         End While
+        g.Dispose() : greybrush.Dispose() : yellowbrush.Dispose()
     End Sub
     ''' <summary>
     ''' Same count as Drahth, moving upward: n 16 with pitch 6 from y 250 ends at y 160.
@@ -676,6 +681,7 @@ Public Class Form1
             sposy = sposy - pitch
             n = n - 1
         End While
+        g.Dispose() : greybrush.Dispose() : yellowbrush.Dispose()
     End Sub
 
     Private Sub Drahtdown(ByVal posx As Integer, ByVal posy As Integer, ByVal n As Integer, ByVal pitch As Integer, ByVal delay As Integer)
@@ -695,6 +701,7 @@ Public Class Form1
             sposy = sposy + pitch
             n = n - 1
         End While
+        g.Dispose() : greybrush.Dispose() : yellowbrush.Dispose()
     End Sub
 
     ''' <summary>
