@@ -50,29 +50,22 @@ Public Class Form1
         ' Fills drawn elsewhere with CreateGraphics vanish on each refresh. The coordinates here
         ' must match those used in LEDAUS, LEDLEITUNG, LEDRX and RESETHIER.
         Using g = Graphics.FromImage(PictureBox1.Image)
-            Using shadowBrush = New SolidBrush(Color.FromArgb(180, Color.Black))
+            g.DrawEllipse(Pens.Black, 122, 290, 12, 12)
+            g.DrawEllipse(Pens.Black, 144, 290, 12, 12)
+            g.DrawEllipse(Pens.Black, 166, 290, 12, 12)
+            g.DrawEllipse(Pens.Black, 188, 290, 12, 12)
+            g.DrawEllipse(Pens.Black, 210, 290, 12, 12)
+            g.DrawEllipse(Pens.Black, 668, 290, 12, 12)
+            g.DrawEllipse(Pens.Black, 690, 290, 12, 12)
+            g.DrawEllipse(Pens.Black, 712, 290, 12, 12)
+            g.DrawEllipse(Pens.Black, 734, 290, 12, 12)
+            g.DrawEllipse(Pens.Black, 756, 290, 12, 12)
 
-                Dim farbk As New Color
-                farbk = Color.Black
-                Dim myPen As New Pen(farbk, 4)
-
-                g.DrawEllipse(Pens.Black, 122, 290, 12, 12)
-                g.DrawEllipse(Pens.Black, 144, 290, 12, 12)
-                g.DrawEllipse(Pens.Black, 166, 290, 12, 12)
-                g.DrawEllipse(Pens.Black, 188, 290, 12, 12)
-                g.DrawEllipse(Pens.Black, 210, 290, 12, 12)
-                g.DrawEllipse(Pens.Black, 668, 290, 12, 12)
-                g.DrawEllipse(Pens.Black, 690, 290, 12, 12)
-                g.DrawEllipse(Pens.Black, 712, 290, 12, 12)
-                g.DrawEllipse(Pens.Black, 734, 290, 12, 12)
-                g.DrawEllipse(Pens.Black, 756, 290, 12, 12)
-
-                g.DrawEllipse(Pens.Black, 393, 155, 12, 12)
-                g.DrawEllipse(Pens.Black, 415, 155, 12, 12)
-                g.DrawEllipse(Pens.Black, 437, 155, 12, 12)
-                g.DrawEllipse(Pens.Black, 459, 155, 12, 12)
-                g.DrawEllipse(Pens.Black, 481, 155, 12, 12)
-            End Using
+            g.DrawEllipse(Pens.Black, 393, 155, 12, 12)
+            g.DrawEllipse(Pens.Black, 415, 155, 12, 12)
+            g.DrawEllipse(Pens.Black, 437, 155, 12, 12)
+            g.DrawEllipse(Pens.Black, 459, 155, 12, 12)
+            g.DrawEllipse(Pens.Black, 481, 155, 12, 12)
         End Using
 
     End Sub
@@ -311,8 +304,6 @@ Public Class Form1
 
 
         Dim g As Graphics = Me.PictureBox1.CreateGraphics()
-        Dim farbe As New Color
-        farbe = Color.Red
         Dim brushd = New SolidBrush(Color.DarkGray)
         Dim brushr = New SolidBrush(Color.Red)
 
@@ -332,8 +323,6 @@ Public Class Form1
 
 
         Dim g As Graphics = Me.PictureBox1.CreateGraphics()
-        Dim farbe As New Color
-        farbe = Color.Red
         Dim brushd = New SolidBrush(Color.DarkGray)
         Dim brushr = New SolidBrush(Color.Red)
 
@@ -352,8 +341,6 @@ Public Class Form1
 
 
         Dim g As Graphics = Me.PictureBox1.CreateGraphics()
-        Dim farbe As New Color
-        farbe = Color.Red
         Dim brushd = New SolidBrush(Color.DarkGray)
         Dim brushr = New SolidBrush(Color.Red)
 
@@ -376,10 +363,7 @@ Public Class Form1
     Private Sub RESETHIER()
 
         Dim g As Graphics = Me.PictureBox1.CreateGraphics()
-        Dim farbe As New Color
-        farbe = Color.Red
         Dim brushd = New SolidBrush(Color.DarkGray)
-        Dim brushr = New SolidBrush(Color.Red)
         ' Refresh comes before the gray fills, because in the other order it would erase them
         ' again.
         PictureBox1.Refresh()
@@ -402,7 +386,7 @@ Public Class Form1
         g.FillEllipse(brushd, 437, 155, 12, 12)
         g.FillEllipse(brushd, 459, 155, 12, 12)
         g.FillEllipse(brushd, 481, 155, 12, 12)
-        g.Dispose() : brushd.Dispose() : brushr.Dispose()
+        g.Dispose() : brushd.Dispose()
 
 
         Z1 = Nothing
