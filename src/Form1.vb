@@ -510,10 +510,8 @@ Public Class Form1
     ''' </summary>
     Private Sub Paketh(ByVal posx As Integer, posy As Integer, farbe As Integer)
         Dim g As Graphics = Me.PictureBox1.CreateGraphics()
-        Dim frm As Graphics = Me.CreateGraphics()
         Dim yellowbrush = New SolidBrush(Color.Yellow)
         Dim weissbrush = New SolidBrush(Color.FromArgb(RGB(192, 192, 192)))
-        Dim greybrush = New SolidBrush(Color.FromArgb(RGB(192, 192, 192)))
 
 
         If farbe = 1 Then
@@ -534,10 +532,8 @@ Public Class Form1
 
     Private Sub Paketv(ByVal posx As Integer, posy As Integer, farbe As Integer)
         Dim g As Graphics = Me.PictureBox1.CreateGraphics()
-        Dim frm As Graphics = Me.CreateGraphics()
         Dim yellowbrush = New SolidBrush(Color.Yellow)
         Dim weissbrush = New SolidBrush(Color.FromArgb(RGB(192, 192, 192)))
-        Dim greybrush = New SolidBrush(Color.Gray)
 
         If farbe = 1 Then
             g.FillEllipse(yellowbrush, posx, posy, 6, 6)
@@ -556,10 +552,8 @@ Public Class Form1
     End Sub
     Private Sub Paketdown(ByVal posx As Integer, posy As Integer, farbe As Integer)
         Dim g As Graphics = Me.PictureBox1.CreateGraphics()
-        Dim frm As Graphics = Me.CreateGraphics()
         Dim yellowbrush = New SolidBrush(Color.Yellow)
         Dim weissbrush = New SolidBrush(Color.FromArgb(RGB(192, 192, 192)))
-        Dim greybrush = New SolidBrush(Color.Gray)
 
         If farbe = 1 Then
             g.FillEllipse(yellowbrush, posx, posy, 6, 6)
@@ -628,7 +622,6 @@ Public Class Form1
     ''' </summary>
     Private Sub Drahth(ByVal posx As Integer, ByVal posy As Integer, ByVal n As Integer, ByVal pitch As Integer, ByVal delay As Integer)
         Dim g As Graphics = Me.PictureBox1.CreateGraphics
-        Dim greybrush = New SolidBrush(Color.FromArgb(192, 192, 192))
         Dim yellowbrush = New SolidBrush(Color.Yellow)
         Dim i As Integer = 1
         Dim sposx As Integer
@@ -643,14 +636,13 @@ Public Class Form1
             sposx = sposx + pitch
             n = n - 1
         End While
-        g.Dispose() : greybrush.Dispose() : yellowbrush.Dispose()
+        g.Dispose() : yellowbrush.Dispose()
     End Sub
     ''' <summary>
     ''' Same count as Drahth, moving upward: n 16 with pitch 6 from y 250 ends at y 160.
     ''' </summary>
     Private Sub Drahtup(ByVal posx As Integer, ByVal posy As Integer, ByVal n As Integer, ByVal pitch As Integer, ByVal delay As Integer)
         Dim g As Graphics = Me.PictureBox1.CreateGraphics
-        Dim greybrush = New SolidBrush(Color.FromArgb(192, 192, 192))
         Dim yellowbrush = New SolidBrush(Color.Yellow)
         Dim i As Integer = 1
         Dim sposy As Integer
@@ -665,12 +657,11 @@ Public Class Form1
             sposy = sposy - pitch
             n = n - 1
         End While
-        g.Dispose() : greybrush.Dispose() : yellowbrush.Dispose()
+        g.Dispose() : yellowbrush.Dispose()
     End Sub
 
     Private Sub Drahtdown(ByVal posx As Integer, ByVal posy As Integer, ByVal n As Integer, ByVal pitch As Integer, ByVal delay As Integer)
         Dim g As Graphics = Me.PictureBox1.CreateGraphics
-        Dim greybrush = New SolidBrush(Color.FromArgb(192, 192, 192))
         Dim yellowbrush = New SolidBrush(Color.Yellow)
         Dim i As Integer = 1
         Dim sposy As Integer
@@ -685,7 +676,7 @@ Public Class Form1
             sposy = sposy + pitch
             n = n - 1
         End While
-        g.Dispose() : greybrush.Dispose() : yellowbrush.Dispose()
+        g.Dispose() : yellowbrush.Dispose()
     End Sub
 
     ''' <summary>
